@@ -89,9 +89,8 @@ Public Class Browser
             form.Add(New StringContent(pair.Value), pair.Key)
         Next
         Dim fileField As Match = Regex.Match(Html, "<input\b[^>]*type=""file""[^>]*>")
-        If fileField.Success Then
-            Dim content As New ByteArrayContent(If(Upload Is Nothing, New Byte() {}, File.ReadAllBytes(Path.Combine(DataDir, Upload))))
-            form.Add(content, Attr(fileField.Value, "name"), If(Upload, ""))
+        If fileField.Success AndAlso Upload IsNot Nothing Then
+            form.Add(New ByteArrayContent(File.ReadAllBytes(Path.Combine(DataDir, Upload))), Attr(fileField.Value, "name"), Upload)
         End If
         Dim action As String = Attr(Regex.Match(Html, "<form\b[^>]*>").Value, "action")
         Take(_client.PostAsync(New Uri(_url, action), form).Result)
