@@ -16,7 +16,7 @@ if [ -n "$missing" ]; then
 fi
 dotnet build src/App.vbproj -nologo -v q || exit 1
 
-rm -rf "$RUN" && mkdir -p "$RUN/mail"
+rm -rf "$RUN" && mkdir -p "$RUN"/mail/{new,cur,tmp}
 cat > "$RUN/nginx.conf" <<CONF
 worker_processes 1;
 daemon off;
@@ -47,7 +47,9 @@ pids=()
 stop() { kill "${pids[@]}" 2>/dev/null; wait "${pids[@]}" 2>/dev/null; }
 trap stop EXIT
 trap 'exit 130' INT TERM
-/usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:2525 -c aiosmtpd.handlers.Mailbox "$RUN/mail" >"$RUN/smtp.log" 2>&1 &
+# aiosmtpd refuses lines over 1000 bytes, and Mono sends the page's one-line HTML body as it is: raise the limit.
+/usr/bin/python3 -c 'import aiosmtpd.smtp, aiosmtpd.main; aiosmtpd.smtp.SMTP.line_length_limit = 1 << 20; aiosmtpd.main.main()' \
+  -n -l 127.0.0.1:2525 -c aiosmtpd.handlers.Mailbox "$RUN/mail" >"$RUN/smtp.log" 2>&1 &
 pids+=($!)
 fastcgi-mono-server4 /applications=/:"$TOP/src" /socket=tcp:127.0.0.1:9000 >"$RUN/mono.log" 2>&1 &
 pids+=($!)

@@ -456,6 +456,7 @@ Partial Class UploadFile
                     trGrid.Visible = True
                     uxExistinBatchGrid.DataSource = ds
                     uxExistinBatchGrid.DataBind()
+                    uxExistinBatchGrid_RowDataBound(Nothing, Nothing) ' Mono's GridView fills Rows only after the binding's RowDataBound events
                 Else
                     trGrid.Visible = False
                     uxExistinBatchGrid.DataSource = Nothing
@@ -696,7 +697,6 @@ Partial Class UploadFile
             proxy1.Close()
 
             Dim wc As SmtpClient = New SmtpClient(ds.Tables(0).Rows(0)("SmtpClient").ToString())
-            wc.UseDefaultCredentials = True
             wc.DeliveryMethod = SmtpDeliveryMethod.Network
             Dim addr As String = ds.Tables(0).Rows(0)("EmailId").ToString()
             Dim pass As String = ds.Tables(0).Rows(0)("PasswordText").ToString()

@@ -96,6 +96,12 @@ Public Class Browser
         Take(_client.PostAsync(New Uri(_url, action), form).Result)
     End Sub
 
+    ' The mail in the SMTP stand-in's maildir to the address that holds the text, or Nothing.
+    Public Shared Function Mail(ByVal address As String, ByVal text As String) As String
+        Dim folder As String = Path.Combine(If(Environment.GetEnvironmentVariable("MAIL_DIR"), "/tmp/helpdesk-run/mail"), "new")
+        Return Directory.GetFiles(folder).Select(Function(f) File.ReadAllText(f)).FirstOrDefault(Function(m) m.Contains("To: " & address & vbLf) AndAlso m.Contains(text))
+    End Function
+
     ' The page's text without its markup.
     Public ReadOnly Property Text() As String
         Get
