@@ -73,15 +73,15 @@ Public Class Browser
         Throw New InvalidOperationException("No element " & shortName & " on the page.")
     End Function
 
-    ' Posts the form back through the given control (a button, or a control that posts back when changed),
-    ' with changes given as "name=value".
+    ' Posts the form back through the given control (a button, or a control that posts back, by the end of its
+    ' name or by its full name), with changes given as "name=value".
     Public Sub Post(ByVal control As String, ParamArray changes() As String)
         Dim values As Dictionary(Of String, String) = Fields()
         For Each change As String In changes
             Dim pair() As String = change.Split("="c, 2)
             values(NameOf_(pair(0))) = pair(1)
         Next
-        Dim target As String = NameOf_(control)
+        Dim target As String = If(control.Contains("$"), control, NameOf_(control))
         Dim button As Match = Regex.Match(Html, "<input\b[^>]*type=""submit""[^>]*name=""" & Regex.Escape(target) & """[^>]*>")
         If button.Success Then values(target) = Attr(button.Value, "value") Else values("__EVENTTARGET") = target
         Dim form As New MultipartFormDataContent
