@@ -54,7 +54,7 @@ Namespace System.Data.OleDb
                     Do While reader.Name <> sheet
                         If Not reader.NextResult() Then Throw New InvalidOperationException("The workbook has no sheet named '" & sheet & "'.")
                     Loop
-                    Dim table As DataTable = If(dataSet.Tables.Contains(tableName), dataSet.Tables(tableName), dataSet.Tables.Add(tableName))
+                    Dim table As DataTable = dataSet.Tables.Add(tableName)
                     Dim count As Integer = 0
                     Do While reader.Read()
                         Dim cells(reader.FieldCount - 1) As String

@@ -127,9 +127,9 @@ Namespace MelleLio.WsHelpDesk.Proxy
             Return result
         End Function
 
-        Friend Function AddLevel(ByVal batchNo As Integer, ByVal level As String, ByVal userId As Integer, ByVal remarks As String) As DataRow
-            Return Data.Tables("BatchLevels").Rows.Add(batchNo, level, UserName(userId), Date.Now.ToString("dd/MM/yyyy HH:mm"), remarks)
-        End Function
+        Friend Sub AddLevel(ByVal batchNo As Integer, ByVal level As String, ByVal userId As Integer, ByVal remarks As String)
+            Data.Tables("BatchLevels").Rows.Add(batchNo, level, UserName(userId), Date.Now.ToString("dd/MM/yyyy HH:mm"), remarks)
+        End Sub
 
     End Module
 
