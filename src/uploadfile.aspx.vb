@@ -162,28 +162,28 @@ Partial Class UploadFile
                 End If
 
                 Dim uploadName As String = Path.GetFileName(Me.uxUploadFile.FileName)
-                Dim uploadExt As String = Path.GetExtension(uploadName)
+                Dim uploadExt As String = Path.GetExtension(uploadName).ToLower()
                 If uploadExt <> ".xls" AndAlso uploadExt <> ".xlsx" Then
                     MessageBox.Show("Please select proper data sheet with valid table structure.", MessageBox.eMessageType.Error)
                     Exit Sub
                 End If
 
-                Dim fileName As String = Path.Combine(Server.MapPath("~/BatchFiles"), uploadName)
+                Dim fileName As String = Path.Combine(Server.MapPath("~/BatchFiles"), Guid.NewGuid().ToString() & uploadExt)
                 Me.uxUploadFile.SaveAs(fileName)
 
                 Dim connectionString As String = String.Empty
+                Dim conn As New OleDbConnection
                 Try
-                    Dim fileExt As String = System.IO.Path.GetExtension(Me.uxUploadFile.PostedFile.FileName)
+                    Dim fileExt As String = System.IO.Path.GetExtension(Me.uxUploadFile.PostedFile.FileName).ToLower()
 
                     If fileExt = ".xls" Then
                         connectionString = String.Format("Provider=Microsoft.Jet.OLEDB.4.0;Data Source={0};Extended Properties='Excel 8.0;HDR=Yes; IMEX=1'", fileName)
                     Else
                         If fileExt = ".xlsx" Then
-                            connectionString = String.Format("Provider=Microsoft.ACE.OLEDB.12.0;Data Source={0}; Extended Properties='Excel 8.0;HDR=YES; IMEX=1'", fileName)
+                            connectionString = String.Format("Provider=Microsoft.ACE.OLEDB.12.0;Data Source={0}; Extended Properties='Excel 12.0 Xml;HDR=YES; IMEX=1'", fileName)
                         End If
                     End If
 
-                    Dim conn As New OleDbConnection
                     Dim cmd As New Data.OleDb.OleDbCommand
                     Dim oleda As OleDbDataAdapter
 
@@ -219,6 +219,9 @@ Partial Class UploadFile
                     conn.Close()
                 Catch ex As Exception
                     MessageBox.Show("Please select proper data sheet with valid table structure. - " & ex.Message, MessageBox.eMessageType.Error)
+                Finally
+                    conn.Close()
+                    File.Delete(fileName)
                 End Try
 
             Else

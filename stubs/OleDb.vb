@@ -1,7 +1,8 @@
 ' Stand-in for the OLE DB Excel providers (Microsoft.Jet.OLEDB.4.0 / Microsoft.ACE.OLEDB.12.0), which are Windows DLLs
 ' and which Mono's System.Data.OleDb does not implement. Compiled into App.dll, these types take the page's OleDb calls;
-' the workbook (.xls or .xlsx) is read by the ExcelDataReader package: the sheet named in "[Sheet$]", first row as
-' column names (HDR=Yes), cells as text.
+' the workbook is read by the ExcelDataReader package in the format that Extended Properties names ("Excel 8.0": a
+' binary .xls, else an Office Open XML .xlsx): the sheet named in "[Sheet$]", first row as column names (HDR=Yes),
+' cells as text.
 Imports System.Data.Common
 Imports System.Globalization
 Imports System.IO
@@ -49,8 +50,9 @@ Namespace System.Data.OleDb
         Public Function Fill(ByVal dataSet As DataSet, ByVal tableName As String) As Integer
             Dim sheet As String = Regex.Match(_command.CommandText, "\[(.+?)\$?\]").Groups(1).Value
             Dim header As Boolean = Not Regex.IsMatch(_command.Connection.Setting("Extended Properties"), "HDR\s*=\s*No", RegexOptions.IgnoreCase)
+            Dim binary As Boolean = Regex.IsMatch(_command.Connection.Setting("Extended Properties"), "Excel 8\.0", RegexOptions.IgnoreCase)
             Using stream As FileStream = File.OpenRead(_command.Connection.Setting("Data Source"))
-                Using reader As IExcelDataReader = ExcelReaderFactory.CreateReader(stream)
+                Using reader As IExcelDataReader = If(binary, ExcelReaderFactory.CreateBinaryReader(stream), ExcelReaderFactory.CreateOpenXmlReader(stream))
                     Do While reader.Name <> sheet
                         If Not reader.NextResult() Then Throw New InvalidOperationException("The workbook has no sheet named '" & sheet & "'.")
                     Loop

@@ -19,6 +19,9 @@ Public Class UploadTests
         Assert.Equal("", maker.Message)
         ' Mono renders the disabled account list with this class.
         Assert.Matches("<select[^>]*_uxAccount"" class=""aspNetDisabled", maker.Html)
+        ' The uploaded workbook is not left in the site's folder for others to fetch.
+        maker.Open("/BatchFiles/good.xlsx")
+        Assert.Equal(Net.HttpStatusCode.NotFound, maker.Status)
     End Sub
 
     <Fact>
