@@ -8,7 +8,7 @@ RUN=${RUN_DIR:-/tmp/helpdesk-run}
 PORT=8080
 
 missing=""
-for package in mono-fastcgi-server4 nginx-light python3-aiosmtpd binutils-mingw-w64-x86-64; do
+for package in mono-fastcgi-server4 nginx-light python3-aiosmtpd binutils-mingw-w64-x86-64 openssl ca-certificates-mono; do
   dpkg -s "$package" >/dev/null 2>&1 || missing="$missing $package"
 done
 if [ -n "$missing" ]; then
@@ -47,11 +47,29 @@ pids=()
 stop() { kill "${pids[@]}" 2>/dev/null; wait "${pids[@]}" 2>/dev/null; }
 trap stop EXIT
 trap 'exit 130' INT TERM
+# The SMTP stand-in takes mail only after STARTTLS, with a certificate for localhost made for this run and trusted by
+# the site's Mono alone (a user store under $RUN), and AUTH with the mail account of the service's e-mail settings.
+openssl req -x509 -newkey rsa:2048 -nodes -days 30 -subj /CN=localhost -addext subjectAltName=DNS:localhost \
+  -keyout "$RUN/smtp-key.pem" -out "$RUN/smtp-cert.pem" >/dev/null 2>&1 || exit 1
+XDG_CONFIG_HOME=$RUN/config cert-sync --quiet --user "$RUN/smtp-cert.pem" || exit 1
 # aiosmtpd refuses lines over 1000 bytes, and Mono sends the page's one-line HTML body as it is: raise the limit.
-/usr/bin/python3 -c 'import aiosmtpd.smtp, aiosmtpd.main; aiosmtpd.smtp.SMTP.line_length_limit = 1 << 20; aiosmtpd.main.main()' \
-  -n -l 127.0.0.1:2525 -c aiosmtpd.handlers.Mailbox "$RUN/mail" >"$RUN/smtp.log" 2>&1 &
+# Mono's SmtpClient speaks TLS 1.0 alone, which Python's default context refuses: allow it.
+/usr/bin/python3 -W ignore::DeprecationWarning -c '
+import ssl, sys, xml.etree.ElementTree, aiosmtpd.smtp, aiosmtpd.main
+aiosmtpd.smtp.SMTP.line_length_limit = 1 << 20
+def tls10(purpose, make=ssl.create_default_context):
+    context = make(purpose)
+    context.minimum_version = ssl.TLSVersion.TLSv1
+    context.set_ciphers("DEFAULT:@SECLEVEL=0")
+    return context
+ssl.create_default_context = tls10
+mailbox = xml.etree.ElementTree.parse(sys.argv.pop(1)).find("EmailConfig")
+aiosmtpd.smtp.login_always_fail = lambda mechanism, login, password: \
+    (login, password) == (mailbox.findtext("EmailId").encode(), mailbox.findtext("PasswordText").encode())
+aiosmtpd.main.main()' stubs/WsHelpDesk.xml -n -l 127.0.0.1:2525 --tlscert "$RUN/smtp-cert.pem" --tlskey "$RUN/smtp-key.pem" \
+  -c aiosmtpd.handlers.Mailbox "$RUN/mail" >"$RUN/smtp.log" 2>&1 &
 pids+=($!)
-fastcgi-mono-server4 /applications=/:"$TOP/src" /socket=tcp:127.0.0.1:9000 >"$RUN/mono.log" 2>&1 &
+XDG_CONFIG_HOME=$RUN/config fastcgi-mono-server4 /applications=/:"$TOP/src" /socket=tcp:127.0.0.1:9000 >"$RUN/mono.log" 2>&1 &
 pids+=($!)
 nginx -c "$RUN/nginx.conf" &
 pids+=($!)

@@ -708,7 +708,7 @@ Partial Class UploadFile
 
             wc.Credentials = New NetworkCredential(addr, pass)
             wc.Host = smtpc
-            wc.EnableSsl = False
+            wc.EnableSsl = True
             wc.Send(mm)
             mm.Dispose()
             System.Threading.Thread.Sleep(1000)
