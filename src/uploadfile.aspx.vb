@@ -49,6 +49,7 @@ Partial Class UploadFile
             uxPostedBatchDetails.Visible = False
             Dim proxy As New MelleLio.WsHelpDesk.Proxy.RequestClient
             Dim ds As DataSet = proxy.ViewPostedBatch(0, SessionHelper.User.UserId)
+            proxy.Close()
             If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then
                 uxPostedGrid.DataSource = ds
                 If Not ds Is Nothing AndAlso ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then
@@ -393,21 +394,22 @@ Partial Class UploadFile
             End If
 
             Dim proxy As New MelleLio.WsHelpDesk.Proxy.RequestClient
-            Dim BatchID As Int16 = proxy.SaveDeleteBatchDetail(ds.GetXml, 0)
+            Dim BatchID As Integer = proxy.SaveDeleteBatchDetail(ds.GetXml, 0)
             If BatchID > 0 Then
+                Dim mailError As String = String.Empty
                 ds = Nothing
                 ds = proxy.GetNextLevelUser(SessionHelper.User.UserId, CType(uxAccount.SelectedValue, Integer))
 
                 If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then
                     If Not IsDBNull(ds.Tables(0).Rows(0)("Email")) Then
-                        Me.SendMail(CType(ds.Tables(0).Rows(0)("Email"), String), "", BatchID)
+                        Me.SendMail(CType(ds.Tables(0).Rows(0)("Email"), String), mailError, BatchID)
                     End If
                 End If
 
                 proxy.Close()
 
                 uxCancel_Click(Nothing, Nothing)
-                MessageBox.Show("Batch file saved successfully. The batch number is " & BatchID.ToString())
+                MessageBox.Show("Batch file saved successfully. The batch number is " & BatchID.ToString() & IIf(mailError = String.Empty, "", ". E-mail not sent: " & mailError))
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, MessageBox.eMessageType.Error)
@@ -455,6 +457,7 @@ Partial Class UploadFile
             If uxAccountExisting.SelectedIndex > 0 Then
                 Dim proxy As New MelleLio.WsHelpDesk.Proxy.RequestClient
                 Dim ds As DataSet = proxy.LoadBatchDetail(CType(uxAccountExisting.SelectedValue, Integer), SessionHelper.User.UserId, 0, 0)
+                proxy.Close()
                 If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then
                     trGrid.Visible = True
                     uxExistinBatchGrid.DataSource = ds
@@ -508,6 +511,7 @@ Partial Class UploadFile
 
                 Dim proxy As New MelleLio.WsHelpDesk.Proxy.RequestClient
                 Dim ds As DataSet = proxy.LoadBatchDetail(CType(uxVerifyAccount.SelectedValue, Integer), SessionHelper.User.UserId, 0, 0)
+                proxy.Close()
                 If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then
                     uxVerifyBatchFileListRow.Visible = True
                     uxVerifyGrid.DataSource = ds
@@ -545,6 +549,7 @@ Partial Class UploadFile
 
             Dim proxy As New MelleLio.WsHelpDesk.Proxy.RequestClient
             Dim ds As DataSet = proxy.LoadBatchDetail(0, 0, 0, CType(pkValue, Integer))
+            proxy.Close()
             If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 AndAlso ds.Tables(1).Rows.Count > 0 Then
                 uxVerifySearch.Visible = False
                 uxVerifyBatch.Visible = True
@@ -573,17 +578,17 @@ Partial Class UploadFile
             Dim proxy As New MelleLio.WsHelpDesk.Proxy.RequestClient
             Dim result As Integer = proxy.VerifyBatchDetail(CType(Session("BatchID"), Integer), SessionHelper.User.UserId, uxVerifyRemarks.Text)
             If result = 1 Then
-
+                Dim mailError As String = String.Empty
                 Dim ds As DataSet = proxy.GetNextLevelUser(SessionHelper.User.UserId, CType(Session("AccountId"), Integer))
                 If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then
                     If Not IsDBNull(ds.Tables(0).Rows(0)("Email")) Then
-                        Me.SendMail(CType(ds.Tables(0).Rows(0)("Email"), String), "", CType(Session("BatchID"), Integer))
+                        Me.SendMail(CType(ds.Tables(0).Rows(0)("Email"), String), mailError, CType(Session("BatchID"), Integer))
                     End If
                 End If
 
                 proxy.Close()
 
-                MessageBox.Show("Batch file verified successfully")
+                MessageBox.Show("Batch file verified successfully" & IIf(mailError = String.Empty, "", ". E-mail not sent: " & mailError))
                 uxVerifyCancel_Click(Nothing, Nothing)
             End If
         Catch ex As Exception
@@ -611,6 +616,7 @@ Partial Class UploadFile
 
             Dim proxy As New MelleLio.WsHelpDesk.Proxy.RequestClient
             Dim ds As DataSet = proxy.ViewPostedBatch(CType(pkValue, Integer), 0)
+            proxy.Close()
             If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 AndAlso ds.Tables(1).Rows.Count > 0 Then
                 uxPostedBatch.Visible = False
                 uxPostedBatchDetails.Visible = True
@@ -654,6 +660,7 @@ Partial Class UploadFile
 
             Dim eproxy As New MelleLio.WsHelpDesk.Proxy.AuthenticationClient
             ds = eproxy.getEmailConfig()
+            eproxy.Close()
 
             If IsDBNull(ds.Tables(0).Rows(0)("EmailId")) OrElse String.IsNullOrEmpty(ds.Tables(0).Rows(0)("EmailId")) Then
                 Throw New ApplicationException("Cannot send the Email ,Help Desk Email-ID is not Configured.")
