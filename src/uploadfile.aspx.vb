@@ -136,7 +136,7 @@ Partial Class UploadFile
                 _MaxRecordCount = maxcount
 
                 uxNote.Visible = True
-                uxNote.InnerText = "NOTE : Batch file with " + maxcount.ToString() + " or less records are allowed to upload."
+                uxNote.InnerText = "NOTE : Batch file with " + maxcount + " or less records are allowed to upload."
             Else
                 uxNote.Visible = False
                 uxNote.InnerText = ""
@@ -441,8 +441,8 @@ Partial Class UploadFile
             Dim pkvalue As Object = uxExistinBatchGrid.DataKeys(grdrowindex).Item(0)
 
             Dim proxy As New MelleLio.WsHelpDesk.Proxy.RequestClient
-            Dim BatchID As Int16 = proxy.SaveDeleteBatchDetail(String.Empty, CType(pkvalue, Integer))
-            If BatchID = 1 Then
+            Dim result As Int16 = proxy.SaveDeleteBatchDetail(String.Empty, CType(pkvalue, Integer))
+            If result = 1 Then
                 uxCancel_Click(Nothing, Nothing)
                 MessageBox.Show("Record deleted successfully")
             End If
@@ -708,13 +708,8 @@ Partial Class UploadFile
 
             Dim wc As SmtpClient = New SmtpClient(ds.Tables(0).Rows(0)("SmtpClient").ToString())
             wc.DeliveryMethod = SmtpDeliveryMethod.Network
-            Dim addr As String = ds.Tables(0).Rows(0)("EmailId").ToString()
-            Dim pass As String = ds.Tables(0).Rows(0)("PasswordText").ToString()
-            Dim smtpc As String = ds.Tables(0).Rows(0)("SmtpClient").ToString()
 
-
-            wc.Credentials = New NetworkCredential(addr, pass)
-            wc.Host = smtpc
+            wc.Credentials = New NetworkCredential(fromMail, pwd)
             wc.EnableSsl = True
             wc.Send(mm)
             mm.Dispose()

@@ -1965,9 +1965,8 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControlContent1(ByVal __ctrl As Control)
-            Dim multiView As MultiView = Me.__BuildControluxMView()
             Dim parser As IParserAccessor = __ctrl
-            parser.AddParsedSubObject(multiView)
+            parser.AddParsedSubObject(Me.__BuildControluxMView())
             __ctrl.SetRenderMethodDelegate(New RenderMethod(AddressOf Me.__RenderContent1))
         End Sub
 
